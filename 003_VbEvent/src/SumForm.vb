@@ -28,7 +28,6 @@ Public Class SumForm
 		' Integer.Parse throws on empty, non-numeric or out-of-range text.
 		Dim a As Integer = Integer.Parse(Text1.Text)
 		Dim b As Integer = Integer.Parse(Text2.Text)
-		Dim c As Integer = a + b
-		MessageBox.Show(c.ToString())
+		MessageBox.Show((a + b).ToString())
 	End Sub
 End Class
